@@ -33,6 +33,8 @@ Module KeyModule
             RK.SetValue("Email", "")
             Dim RetUseCount As Integer
             RetUseCount = UseCountIncrement("MetaTagger") ' Initialize the UseCount Number in Registry.
+            ' UseCountIncrement closed its own handle to this key, which under Mono closes RK too.
+            RK = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & LMSkey, True)
             Registered = False
         End If
         Dim s As String = ""
