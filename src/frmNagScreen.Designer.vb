@@ -65,7 +65,7 @@ Partial Public Class frmNagScreen
         Me.lblUC.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblUC.Location = New System.Drawing.Point(16, 8)
         Me.lblUC.Name = "lblUC"
-        Me.lblUC.Size = New System.Drawing.Size(464, 16)
+        Me.lblUC.Size = New System.Drawing.Size(464, 24)
         Me.lblUC.TabIndex = 5
         Me.lblUC.Text = "UseCount"
         Me.lblUC.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

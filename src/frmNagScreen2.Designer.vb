@@ -31,7 +31,7 @@ Partial Class frmNagScreen2
         Me.lblNag.Name = "lblNag"
         Me.lblNag.Size = New System.Drawing.Size(344, 96)
         Me.lblNag.TabIndex = 0
-        Me.lblNag.Text = "Please register MetaTagger soon!  Registration keeps the program you use working for you, and qualifies you for free updates and support."
+        Me.lblNag.Text = "Please register MetaTagger!  A registered copy saves your pages without these reminders."
         Me.lblNag.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'btnOK
@@ -48,10 +48,11 @@ Partial Class frmNagScreen2
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.DarkSalmon
         Me.ClientSize = New System.Drawing.Size(376, 176)
-        Me.ControlBox = False
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.lblNag)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
         Me.Name = "frmNagScreen2"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Please Register"
