@@ -45,5 +45,7 @@ Public MustInherit Class ProgramTest
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             f.Dispose()
         Next
+        Directory.SetCurrentDirectory(Path.GetTempPath())
+        Directory.Delete(Folder, True)
     End Sub
 End Class
