@@ -176,23 +176,25 @@ Public Class frmMain
     End Function
 
     Private Sub ShowEditorName()
-        If EditorSetting("HTMLEditorName") = "" Then
+        Dim EditorName As String = EditorSetting("HTMLEditorName")
+        If EditorName = "" Then
             mnuHTMLEditor.Text = "HTML Editor"
         Else
-            mnuHTMLEditor.Text = "Edit with " & EditorSetting("HTMLEditorName")
+            mnuHTMLEditor.Text = "Edit with " & EditorName
         End If
     End Sub
 
     Private Sub mnuHTMLEditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHTMLEditor.Click
+        Dim EditorLocation As String = EditorSetting("HTMLEditorLocation")
         If fileloc = "" Then
             MsgBox("Please open a page first.")
-        ElseIf EditorSetting("HTMLEditorLocation") = "" Then
+        ElseIf EditorLocation = "" Then
             MsgBox("Please pick an HTML editor under Tools > Options.")
         Else
             Try
-                Process.Start(EditorSetting("HTMLEditorLocation"), Chr(34) & fileloc & Chr(34))
+                Process.Start(EditorLocation, Chr(34) & fileloc & Chr(34))
             Catch ex As Exception
-                MsgBox("Error launching " & EditorSetting("HTMLEditorLocation"))
+                MsgBox("Error launching " & EditorLocation)
             End Try
         End If
     End Sub
