@@ -124,7 +124,7 @@ Public Class frmMain
         End If
         File.Copy(fileloc, sDirectory + "\" + Path.GetFileName(fileloc), True)
 
-        If Not Regex.IsMatch(PageText, "<head\b", RegexOptions.IgnoreCase) Then
+        If noHEAD Then
             ' A failed match stands at 0 with length 0, so without <html> the head goes on top.
             Dim HtmlTag As Match = Regex.Match(PageText, "<html\b[^>]*>", RegexOptions.IgnoreCase)
             PageText = PageText.Insert(HtmlTag.Index + HtmlTag.Length, Environment.NewLine & "<head>" & Environment.NewLine & "</head>")
