@@ -61,6 +61,7 @@ Module Module1
         ' Main and ends the program.
         Dim MTFramework As New frmMain
         MTFramework.ShowDialog()
+        MTFramework.Dispose()
 
     End Sub
 

@@ -24,6 +24,7 @@ Public Class frmMain
                 LicenseAgree("MetaTagger", True)
                 LicAgree = True
             Else
+                Me.Dispose()
                 End
             End If
         End If
@@ -84,6 +85,7 @@ Public Class frmMain
         Dialog.TextBox1.Text = String.Join(vbCrLf, Found.ToArray())
         EncodeEmail = False
         Dialog.ShowDialog()
+        Dialog.Dispose()
         If EncodeEmail = True Then
             PageText = Regex.Replace(PageText, EmailPattern, AddressOf EncodeAddress)
             FileEdited = True
@@ -141,6 +143,7 @@ Public Class frmMain
         If Registered = False Then
             Dim Nag As New frmNagScreen
             Nag.ShowDialog()
+            Nag.Dispose()
         End If
     End Sub
 
@@ -202,16 +205,19 @@ Public Class frmMain
     Private Sub mnuOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOptions.Click
         Dim Dialog As New frmOptions
         Dialog.ShowDialog()
+        Dialog.Dispose()
         ShowEditorName()
     End Sub
 
     Private Sub mnuRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRegister.Click
         Dim Dialog As New frmRegister
         Dialog.ShowDialog()
+        Dialog.Dispose()
     End Sub
 
     Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
         Dim Dialog As New frmAbout
         Dialog.ShowDialog()
+        Dialog.Dispose()
     End Sub
 End Class
