@@ -24,7 +24,12 @@ Public Class frmOptions
 
     Private Sub btnSaveOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveOptions.Click
 
-        SaveHTMLEditor()
+        Try
+            SaveHTMLEditor()
+        Catch ex As Exception
+            MsgBox("Options could not be saved: " & ex.Message)
+            Exit Sub
+        End Try
 
         If Me.chkDelBak.Checked = True Then
 
@@ -105,7 +110,11 @@ Public Class frmOptions
 
     Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        LoadHTMLEditor()
+        Try
+            LoadHTMLEditor()
+        Catch ex As Exception
+            MsgBox("Options could not be loaded: " & ex.Message)
+        End Try
         ' Setting this to False does not open the confirmation, because the handler only asks
         ' when the box becomes checked.
         chkDelBak.Checked = False

@@ -53,4 +53,16 @@ Public Class StartTests
         Assert.Equal("Pad", Again.txtHTMLEditorName.Text)
         Assert.Equal("/usr/bin/pad", Again.txtHTMLEditor.Text)
     End Sub
+
+    <Fact>
+    Public Sub OptionsWithoutTheKeySayTheyCannotBeLoadedOrSaved()
+        Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\MetaTagger")
+        Dim Said As Answerer = Answer("OK", "OK")
+        Dim Options As New frmOptions
+        Options.Show()
+        Options.btnSaveOptions.PerformClick()
+        Assert.StartsWith("Options could not be loaded: ", Said.Said(0))
+        Assert.StartsWith("Options could not be saved: ", Said.Said(1))
+        Assert.True(Options.Visible)
+    End Sub
 End Class
