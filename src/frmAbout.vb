@@ -27,7 +27,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        Dim objTmp As New frmSplash()
-        objTmp.ShowDialog()
+        Dim Splash As New frmSplash()
+        Splash.ShowDialog()
     End Sub
 End Class
