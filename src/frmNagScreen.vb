@@ -13,11 +13,9 @@ Partial Public Class frmNagScreen
     ''' </summary>
     Private Sub btnBuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuy.Click
 
-        Dim ExceptError As System.Exception
-
         Try
             System.Diagnostics.Process.Start("IExplore.exe", "http://www.vendor.example/software")
-        Catch ExceptError
+        Catch ExceptError As System.Exception
             MsgBox("Error launching Internet Explorer")
         End Try
         ' Runs even when the browser fails to start.
