@@ -99,7 +99,7 @@ Public Class frmOptions
 
     Private Sub SaveHTMLEditor()
 
-        Dim RegKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Metatagger", True)
+        Dim RegKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\MetaTagger", True)
 
         RegKey.SetValue("HTMLEditorName", Me.txtHTMLEditorName.Text)
         RegKey.SetValue("HTMLEditorLocation", Me.txtHTMLEditor.Text)
