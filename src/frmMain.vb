@@ -195,7 +195,7 @@ Public Class frmMain
             MsgBox("Please pick an HTML editor under Tools > Options.")
         Else
             Try
-                Process.Start(EditorLocation, Chr(34) & fileloc & Chr(34))
+                Process.Start(EditorLocation, ControlChars.Quote & fileloc & ControlChars.Quote)
             Catch ex As Exception
                 MsgBox("Error launching " & EditorLocation)
             End Try
